@@ -4,8 +4,8 @@ Public Class OptiPAC
 
     Private USBDevices As USBDeviceList
     Public Shared mydev As CyUSB.CyHidDevice
-    Private myPID As Integer = 5506
-    Private myVID As Integer = 53769
+    Private myPID As Integer = &H1582
+    Private myVID As Integer = &HD209
     ''' <summary>
     ''' Bit flags, one per checkbox: bit 0 P1 trackball, bit 1 P2 trackball, bits 2 and 3 P1 spinner
     ''' X and Y, bits 4 and 5 P2 spinner X and Y. Checking P1 trackball and P2 spinner Y gives
